@@ -80,7 +80,8 @@ Public Class mainFrm
 #End Region
     Private Sub mainFrm_Load(sender As Object, e As EventArgs) Handles MyBase.Load
         If IsFileExists(frmGuide.INIFile) = True Then
-            GetINI("GameSetting", "GamePath", "", frmGuide.INIFile)
+            frmGuide.path_Game = GetINI("GameSetting", "GamePath", "", frmGuide.INIFile)
+            Label4.Text = frmGuide.path_Game
         End If
     End Sub
     Private Sub Button6_Click(sender As Object, e As EventArgs) Handles Button6.Click
