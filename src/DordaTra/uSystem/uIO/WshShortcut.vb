@@ -115,16 +115,16 @@ Namespace DordaTra.uSystem.uIO
 #Region "IDisposable 成員"
         Private Sub OnlyMeDispose()
             If gComIWshShortcut Is Nothing Then Exit Sub
-            Runtime.InteropServices.Marshal.ReleaseComObject(gComIWshShortcut)
+            If Runtime.InteropServices.Marshal.IsComObject(gComIWshShortcut) Then Runtime.InteropServices.Marshal.ReleaseComObject(gComIWshShortcut)
             gComIWshShortcut = Nothing
         End Sub
         ''' <summary>
-        ''' Call this only once. The shell is set to Nothing here, and passing Nothing to
-        ''' ReleaseComObject throws.
+        ''' Call this only once: the shell is set to Nothing here. Only a COM object is released; a
+        ''' stand-in shell is simply dropped.
         ''' </summary>
         Public Sub Dispose() Implements IDisposable.Dispose
             OnlyMeDispose()
-            Runtime.InteropServices.Marshal.ReleaseComObject(gComIWshShell3)
+            If Runtime.InteropServices.Marshal.IsComObject(gComIWshShell3) Then Runtime.InteropServices.Marshal.ReleaseComObject(gComIWshShell3)
             gComIWshShell3 = Nothing
         End Sub
 #End Region
