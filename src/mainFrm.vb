@@ -142,6 +142,8 @@ Public Class mainFrm
             If ListView1.Items.Count > 0 Then
                 ' False overwrites any existing file rather than appending to it.
                 Dim Ticket As New System.IO.StreamWriter(SaveFileDialog1.FileName, False, System.Text.Encoding.Default) '写入文件模式
+                ' The import splits on CRLF only, whatever the platform's line end is.
+                Ticket.NewLine = vbCrLf
                 Ticket.WriteLine("#----------------------------------------" & vbCrLf &
                                      vbTab & "作者: System" & vbCrLf &
                                      vbTab & "时间：" & TimeOfDay & vbCrLf &
