@@ -1,8 +1,8 @@
 Public Class GamePathTests
     <Fact>
     Public Sub OkSavesThePathThatTheNextStartShows()
-        Dim ini = Path.Combine(Path.GetTempPath(), Path.GetRandomFileName(), "Setting.ini")
-        Directory.CreateDirectory(Path.GetDirectoryName(ini))
+        ' Written the way frmGuide writes it, with a Windows separator before the file name.
+        Dim ini = Directory.CreateDirectory(Path.Combine(Path.GetTempPath(), Path.GetRandomFileName())).FullName & "\Setting.ini"
         frmGuide.INIFile = ini
         Dim dialog As New Dialog1
         dialog.Show()
