@@ -86,8 +86,7 @@ Public Class mainFrm
     End Sub
     Private Sub Button6_Click(sender As Object, e As EventArgs) Handles Button6.Click
         OpenFileDialog1.InitialDirectory = Data_Path
-        OpenFileDialog1.ShowDialog()
-        If OpenFileDialog1.FileName <> "" Then
+        If OpenFileDialog1.ShowDialog() = DialogResult.OK AndAlso OpenFileDialog1.FileName <> "" Then
             ' Clear also removes the columns, so they are re-added in the order getp and the
             ' export read by SubItems index.
             ListView1.Clear()
@@ -137,34 +136,36 @@ Public Class mainFrm
         End If
     End Sub
     Private Sub Button1_Click(sender As Object, e As EventArgs) Handles Button1.Click
-        SaveFileDialog1.ShowDialog()
-        If SaveFileDialog1.FileName <> "" Then
+        If SaveFileDialog1.ShowDialog() = DialogResult.OK AndAlso SaveFileDialog1.FileName <> "" Then
             If ListView1.Items.Count > 0 Then
                 ' False overwrites any existing file rather than appending to it.
                 Dim Ticket As New System.IO.StreamWriter(SaveFileDialog1.FileName, False, System.Text.Encoding.Default) '写入文件模式
-                ' The import splits on CRLF only, whatever the platform's line end is.
-                Ticket.NewLine = vbCrLf
-                Ticket.WriteLine("#----------------------------------------" & vbCrLf &
-                                     vbTab & "作者: System" & vbCrLf &
-                                     vbTab & "时间：" & TimeOfDay & vbCrLf &
-                                     vbTab & "版本：未知" & vbCrLf &
-                                     vbTab & "描述：无" & vbCrLf &
-                                     "#----------------------------------------" & vbCrLf &
-                                     "地图|游戏模式|Sync|环境模式|密码|端口|玩家数量|描述")
-                MsgBox(ListView1.Items.Item(0).SubItems(7).Text)
-                For Each od As ListViewItem In ListView1.Items
-                    Dim Item_Map As String = od.Text
-                    Dim Item_Mode As String = od.SubItems(1).Text
-                    Dim Item_Sync As String = od.SubItems(2).Text
-                    Dim Item_Evn As String = od.SubItems(3).Text
-                    Dim Item_Pass As String = od.SubItems(4).Text
-                    Dim Item_Port As String = od.SubItems(5).Text
-                    Dim Item_Players As String = od.SubItems(6).Text
-                    Dim Item_Des As String = od.SubItems(7).Text
-                    ' The field order must match the import split order.
-                    Ticket.WriteLine(Item_Map & "|" & Item_Mode & "|" & Item_Sync & "|" & Item_Evn & "|" & Item_Pass & "|" & Item_Port & "|" & Item_Players & "|" & Item_Des)
-                Next
-                Ticket.Close()
+                Try
+                    ' The import splits on CRLF only, whatever the platform's line end is.
+                    Ticket.NewLine = vbCrLf
+                    Ticket.WriteLine("#----------------------------------------" & vbCrLf &
+                                         vbTab & "作者: System" & vbCrLf &
+                                         vbTab & "时间：" & TimeOfDay & vbCrLf &
+                                         vbTab & "版本：未知" & vbCrLf &
+                                         vbTab & "描述：无" & vbCrLf &
+                                         "#----------------------------------------" & vbCrLf &
+                                         "地图|游戏模式|Sync|环境模式|密码|端口|玩家数量|描述")
+                    MsgBox(ListView1.Items.Item(0).SubItems(7).Text)
+                    For Each od As ListViewItem In ListView1.Items
+                        Dim Item_Map As String = od.Text
+                        Dim Item_Mode As String = od.SubItems(1).Text
+                        Dim Item_Sync As String = od.SubItems(2).Text
+                        Dim Item_Evn As String = od.SubItems(3).Text
+                        Dim Item_Pass As String = od.SubItems(4).Text
+                        Dim Item_Port As String = od.SubItems(5).Text
+                        Dim Item_Players As String = od.SubItems(6).Text
+                        Dim Item_Des As String = od.SubItems(7).Text
+                        ' The field order must match the import split order.
+                        Ticket.WriteLine(Item_Map & "|" & Item_Mode & "|" & Item_Sync & "|" & Item_Evn & "|" & Item_Pass & "|" & Item_Port & "|" & Item_Players & "|" & Item_Des)
+                    Next
+                Finally
+                    Ticket.Close()
+                End Try
             Else
                 MsgBox("服务器配置是空的！")
             End If
@@ -197,23 +198,23 @@ Public Class mainFrm
 #Region "快捷方式"
     Sub MakeInk(ByRef Path As String)
         ' "null" is the designer text of Label2 before any row is clicked. The Label4 texts mean
-        ' no game path is set. In either case nothing is created.
-        If Label4.Text = "未指定(点击设置)" Or Label4.Text = "" Or Label2.Text = "null" Then
+        ' no game path is set. In these cases, or with no row selected, nothing is created.
+        If Label4.Text = "未指定(点击设置)" Or Label4.Text = "" Or Label2.Text = "null" Or ListView1.SelectedItems.Count = 0 Then
 
         Else
-            ' This program's own command-line arguments are joined with commas and placed before
+            ' This program's own command-line arguments are joined with spaces and placed before
             ' the server arguments.
             Dim sArg As String() = New String(My.Application.CommandLineArgs.Count - 1) {}
             My.Application.CommandLineArgs.CopyTo(sArg, 0)
-            ' Reads the selected row's columns 2 and 0, so a row must be selected. The player
-            ' count comes from the last getp call.
+            ' Reads the selected row's columns 2 and 0. The player count comes from the last getp
+            ' call.
             Dim InkName As String = "[USL]Unturned " & sel_p_PlayerCount & "人," & ListView1.SelectedItems(0).SubItems(2).Text & "模式," & ListView1.SelectedItems(0).SubItems(0).Text & "地图"
             Dim env As DordaTra.uSystem.uIO.WshShortcut
             env = DordaTra.uSystem.uIO.WshShortcut.CreateIn(Path, InkName)
             With env
                 .TargetPath = frmGuide.path_Game
                 ' Label2 starts with a space, which separates it from the copied arguments.
-                .Arguments = String.Join(",", sArg) & Label2.Text
+                .Arguments = String.Join(" ", sArg) & Label2.Text
                 .Description = "使用UntBBS的USL(Unturned开服器)制作的Unturned开服快捷方式，参数：" & Label2.Text
                 .WindowStyle = DordaTra.uSystem.uIO.WshWindowStyle.WshMaximizedFocus
                 .WorkingDirectory = .SpecialFolder(Environment.SpecialFolder.MyDocuments)

@@ -10,6 +10,10 @@ Public Class ServerListFileTests
         Dim f = Opened()
         Ctl(Of ListView)(f, "ListView1").Items.Add(New ListViewItem({"Arena", "Gold", "No Sync", "PvP", "pw", "1", "2", "描述"}))
         Answering(Sub() Ctl(Of Button)(f, "Button1").PerformClick(), Utsd)
+        File.Delete(Utsd)
+        Answering(Sub() Ctl(Of Button)(f, "Button1").PerformClick())
+        Assert.False(File.Exists(Utsd))
+        Answering(Sub() Ctl(Of Button)(f, "Button1").PerformClick(), Utsd)
         f.Close()
 
         Dim g = Opened()
@@ -17,6 +21,9 @@ Public Class ServerListFileTests
         Answering(Sub() Ctl(Of Button)(g, "Button6").PerformClick(), Utsd)
         Assert.Equal({"PEI|Normal|Sync|PvE||25444|20|", "Arena|Gold|No Sync|PvP|pw|1|2|描述"}, Rows(g))
         Assert.Equal(Utsd, Ctl(Of Label)(g, "Label6").Text)
+        Ctl(Of ListView)(g, "ListView1").Items(0).Remove()
+        Assert.Equal({"您没有选择任何文件，未读取数据！"}, Answering(Sub() Ctl(Of Button)(g, "Button6").PerformClick()))
+        Assert.Equal({"Arena|Gold|No Sync|PvP|pw|1|2|描述"}, Rows(g))
         g.Close()
     End Sub
 

@@ -16,8 +16,10 @@ Public Class ShortcutTests
         Assert.Equal({"成功为您在桌面创建了一个快捷方式！"}, messages)
         Dim link = File.ReadAllLines(Path.Combine(Desktop, "[USL]Unturned 20人,Sync模式,PEI地图.lnk"))
         Assert.Contains("TargetPath=/games/Unturned.exe", link)
-        Assert.Contains("Arguments=" & String.Join(",", Environment.GetCommandLineArgs().Skip(1)) & args, link)
+        Assert.Contains("Arguments=" & String.Join(" ", Environment.GetCommandLineArgs().Skip(1)) & args, link)
         Assert.Contains("WindowStyle=3", link)
+        Ctl(Of Button)(f, "Button4").PerformClick()
+        Assert.Empty(Answering(Sub() Ctl(Of Button)(f, "Button2").PerformClick()))
         f.Close()
     End Sub
 

@@ -24,7 +24,7 @@ Namespace DordaTra.uSystem.uIO
                 ''設定快捷方式的目標
                 .TargetPath = Application.ExecutablePath '指向帶捷徑的應用程式的檔案的路徑
                 ''設定命令列的參數
-                .Arguments = String.Join(",", args)
+                .Arguments = String.Join(" ", args)
                 ''設定該快捷方式的說明
                 .Description = My.Application.Info.Description
                 ''設定快捷方式的快捷鍵
