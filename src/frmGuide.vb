@@ -4,7 +4,7 @@
 Public Class frmGuide
     Public Shared INIFile As String = Application.StartupPath & "\Setting.ini"
     ''' <summary>
-    ''' The game's server executable, the target of the shortcuts MakeInk creates.
+    ''' The game's server executable, the target of the shortcuts MakeLnk creates.
     ''' </summary>
     Public Shared path_Game As String = ""
 End Class

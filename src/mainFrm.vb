@@ -179,7 +179,7 @@ Public Class mainFrm
     End Sub
 
     Private Sub Button2_Click(sender As Object, e As EventArgs) Handles Button2.Click
-        MakeInk(0)
+        MakeLnk(Environment.SpecialFolder.Desktop)
     End Sub
 
     Private Sub Button5_Click(sender As Object, e As EventArgs) Handles Button5.Click
@@ -196,7 +196,7 @@ Public Class mainFrm
     End Sub
 #End Region
 #Region "快捷方式"
-    Sub MakeInk(ByRef Path As String)
+    Sub MakeLnk(ByVal folder As Environment.SpecialFolder)
         ' "null" is the designer text of Label2 before any row is clicked. The Label4 texts mean
         ' no game path is set. In these cases, or with no row selected, nothing is created.
         If Label4.Text = "未指定(点击设置)" Or Label4.Text = "" Or Label2.Text = "null" Or ListView1.SelectedItems.Count = 0 Then
@@ -208,10 +208,9 @@ Public Class mainFrm
             My.Application.CommandLineArgs.CopyTo(sArg, 0)
             ' Reads the selected row's columns 2 and 0. The player count comes from the last getp
             ' call.
-            Dim InkName As String = "[USL]Unturned " & sel_p_PlayerCount & "人," & ListView1.SelectedItems(0).SubItems(2).Text & "模式," & ListView1.SelectedItems(0).SubItems(0).Text & "地图"
-            Dim env As DordaTra.uSystem.uIO.WshShortcut
-            env = DordaTra.uSystem.uIO.WshShortcut.CreateIn(Path, InkName)
-            With env
+            Dim LnkName As String = "[USL]Unturned " & sel_p_PlayerCount & "人," & ListView1.SelectedItems(0).SubItems(2).Text & "模式," & ListView1.SelectedItems(0).SubItems(0).Text & "地图"
+            Dim link As DordaTra.uSystem.uIO.WshShortcut = DordaTra.uSystem.uIO.WshShortcut.CreateIn(folder, LnkName)
+            With link
                 .TargetPath = frmGuide.path_Game
                 ' Label2 starts with a space, which separates it from the copied arguments.
                 .Arguments = String.Join(" ", sArg) & Label2.Text
