@@ -39,10 +39,10 @@ Public Class mainFrm
         Else
             sel_p_GameMode = " -normal"
         End If
-        Dim s_s As String = ListView1.SelectedItems(0).SubItems(2).Text
-        If s_s = "Sync" Then
+        Dim s_Sync As String = ListView1.SelectedItems(0).SubItems(2).Text
+        If s_Sync = "Sync" Then
             sel_p_SyncMode = " -sync"
-        ElseIf s_s = "No Sync" Then
+        ElseIf s_Sync = "No Sync" Then
             sel_p_SyncMode = " -nosync"
         Else
             sel_p_SyncMode = " -sync"  '错误默认值
