@@ -101,21 +101,20 @@ Public Class mainFrm
             Try
                 ' This must use the same encoding as the export writer, which is the system ANSI
                 ' code page, or the Chinese text is garbled.
-                Dim rawdata_1024 As String = My.Computer.FileSystem.ReadAllText(OpenFileDialog1.FileName, System.Text.Encoding.Default) '修改文本的编码(非常重要)
+                Dim rawdata As String = My.Computer.FileSystem.ReadAllText(OpenFileDialog1.FileName, System.Text.Encoding.Default) '修改文本的编码(非常重要)
                 ' Only CRLF separates lines. The trailing empty entry after the last WriteLine is
                 ' skipped by the blank check below.
-                Dim listdata_1024() As String = rawdata_1024.Split(New String() {vbCrLf}, StringSplitOptions.None) '分行
+                Dim listdata() As String = rawdata.Split(New String() {vbCrLf}, StringSplitOptions.None) '分行
                 ' The export writes seven lines before the data (two rule lines, four header lines
                 ' and the column-name line), so rows start at index 7.
-                For i As Integer = 7 To listdata_1024.Length - 1
-                    If listdata_1024(i) = "" Or listdata_1024(i) = vbCrLf Or listdata_1024(i) = vbLf Or listdata_1024(i) = vbCr Then
+                For i As Integer = 7 To listdata.Length - 1
+                    If listdata(i) = "" Or listdata(i) = vbCrLf Or listdata(i) = vbLf Or listdata(i) = vbCr Then
                     Else
                         ' The row is split on "|", so a password or description containing "|"
                         ' shifts later fields. A row with fewer than eight fields throws, and rows
                         ' added before it stay in the list.
-                        Dim OneLinedata As String() = listdata_1024(i).Split("|")
-                        Dim lvz As New ListViewItem
-                        lvz = ListView1.Items.Add(OneLinedata(0))
+                        Dim OneLinedata As String() = listdata(i).Split("|")
+                        Dim lvz As ListViewItem = ListView1.Items.Add(OneLinedata(0))
                         lvz.SubItems.Add(OneLinedata(1))
                         lvz.SubItems.Add(OneLinedata(2))
                         lvz.SubItems.Add(OneLinedata(3))
@@ -139,11 +138,11 @@ Public Class mainFrm
         If SaveFileDialog1.ShowDialog() = DialogResult.OK AndAlso SaveFileDialog1.FileName <> "" Then
             If ListView1.Items.Count > 0 Then
                 ' False overwrites any existing file rather than appending to it.
-                Dim Ticket As New System.IO.StreamWriter(SaveFileDialog1.FileName, False, System.Text.Encoding.Default) '写入文件模式
+                Dim Writer As New System.IO.StreamWriter(SaveFileDialog1.FileName, False, System.Text.Encoding.Default) '写入文件模式
                 Try
                     ' The import splits on CRLF only, whatever the platform's line end is.
-                    Ticket.NewLine = vbCrLf
-                    Ticket.WriteLine("#----------------------------------------" & vbCrLf &
+                    Writer.NewLine = vbCrLf
+                    Writer.WriteLine("#----------------------------------------" & vbCrLf &
                                          vbTab & "作者: System" & vbCrLf &
                                          vbTab & "时间：" & TimeOfDay & vbCrLf &
                                          vbTab & "版本：未知" & vbCrLf &
@@ -155,16 +154,16 @@ Public Class mainFrm
                         Dim Item_Map As String = od.Text
                         Dim Item_Mode As String = od.SubItems(1).Text
                         Dim Item_Sync As String = od.SubItems(2).Text
-                        Dim Item_Evn As String = od.SubItems(3).Text
+                        Dim Item_Env As String = od.SubItems(3).Text
                         Dim Item_Pass As String = od.SubItems(4).Text
                         Dim Item_Port As String = od.SubItems(5).Text
                         Dim Item_Players As String = od.SubItems(6).Text
                         Dim Item_Des As String = od.SubItems(7).Text
                         ' The field order must match the import split order.
-                        Ticket.WriteLine(Item_Map & "|" & Item_Mode & "|" & Item_Sync & "|" & Item_Evn & "|" & Item_Pass & "|" & Item_Port & "|" & Item_Players & "|" & Item_Des)
+                        Writer.WriteLine(Item_Map & "|" & Item_Mode & "|" & Item_Sync & "|" & Item_Env & "|" & Item_Pass & "|" & Item_Port & "|" & Item_Players & "|" & Item_Des)
                     Next
                 Finally
-                    Ticket.Close()
+                    Writer.Close()
                 End Try
             Else
                 MsgBox("服务器配置是空的！")
